@@ -1,0 +1,67 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lbDrinkName As System.Windows.Forms.ListBox
+    Friend WithEvents txtRecipe As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbShots As System.Windows.Forms.RadioButton
+    Friend WithEvents rbCocktails As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAllDrinks As System.Windows.Forms.RadioButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbMissLiq2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbMissLiq1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbMissLiq0 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnQuit As System.Windows.Forms.Button
+    Friend WithEvents btnReset As System.Windows.Forms.Button
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents rbVirgin As System.Windows.Forms.RadioButton
+    Friend WithEvents rbHot As System.Windows.Forms.RadioButton
+    Friend WithEvents rbFrozen As System.Windows.Forms.RadioButton
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tssStatusText As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtMissing As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents btnStockReset As System.Windows.Forms.Button
+    Friend WithEvents btnSaveStock As System.Windows.Forms.Button
+    Friend WithEvents lbxHardAlcohol As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbxLiqueurs As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbxMixers As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbxWines As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lbxMisc As System.Windows.Forms.CheckedListBox
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage11 As System.Windows.Forms.TabPage
+    Friend WithEvents btnAddFav As System.Windows.Forms.Button
+    Friend WithEvents txtFavMissing As System.Windows.Forms.TextBox
+    Friend WithEvents txtFavRecipe As System.Windows.Forms.TextBox
+    Friend WithEvents lbxFavDrinks As System.Windows.Forms.ListBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnFavRemove As System.Windows.Forms.Button
+    Friend WithEvents TabPage12 As System.Windows.Forms.TabPage
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents btnMyEdit As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lbxMyList As System.Windows.Forms.ListBox
+    Friend WithEvents txtMyDrinkName As System.Windows.Forms.TextBox
+    Friend WithEvents gbMyType As System.Windows.Forms.GroupBox
+    Friend WithEvents txtMyInstructions As System.Windows.Forms.TextBox
+    Friend WithEvents txtMyAmount As System.Windows.Forms.TextBox
+    Friend WithEvents cbxMyIngredient As System.Windows.Forms.ComboBox
+    Friend WithEvents lbxMyIngredientList As System.Windows.Forms.ListBox
+    Friend WithEvents btnMySave As System.Windows.Forms.Button
+
+End Class
