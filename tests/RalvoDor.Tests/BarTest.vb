@@ -1,0 +1,66 @@
+''' <summary>
+''' Starts the program's own main form in a temporary folder holding the given INI files, and
+''' answers the message boxes the jobs show.
+''' </summary>
+Module BarTest
+
+    Public Const SmallBar As String =
+        "[Alcohol]" & vbLf & "Vodka=True" & vbLf & "Gin=False" & vbLf &
+        "[Liqueur]" & vbLf & "Triple Sec=True" & vbLf &
+        "[Mixer]" & vbLf & "Orange Juice=True" & vbLf & "Cola=False" & vbLf &
+        "[Wine]" & vbLf & "Red Wine=False" & vbLf &
+        "[Miscellaneous]" & vbLf & "Ice=True" & vbLf
+
+    ''' <summary>Writes the files into a new folder and makes it the current one, as the program expects.</summary>
+    Public Function NewBarFolder(ByVal BarIni As String, Optional ByVal UserIni As String = Nothing) As String
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "ralvodor-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Folder)
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "Durbinsbar.ini"), BarIni)
+        If UserIni IsNot Nothing Then IO.File.WriteAllText(IO.Path.Combine(Folder, "Durbinsuser.ini"), UserIni)
+        Environment.CurrentDirectory = Folder
+        ' The modules take these paths once per process, from the folder the program starts in.
+        RecipeRows.BarINIfilename = Folder & "\Durbinsbar.ini"
+        RecipeRows.UserINIfilename = Folder & "\Durbinsuser.ini"
+        Return Folder
+    End Function
+
+    ''' <summary>Shows this thread's default frmMain, the instance the modules address, so its Load runs.</summary>
+    Public Function OpenBar(ByVal BarIni As String, Optional ByVal UserIni As String = Nothing) As frmMain
+        NewBarFolder(BarIni, UserIni)
+        Dim Bar As frmMain = RalvoDor.My.MyProject.Forms.frmMain
+        Bar.Show()
+        Application.DoEvents()
+        Return Bar
+    End Function
+
+    Public Function ReadIni(ByVal Name As String) As String
+        Return IO.File.ReadAllText(IO.Path.Combine(Environment.CurrentDirectory, Name))
+    End Function
+
+    ''' <summary>
+    ''' Runs Action and clicks Button on each message box it opens; returns their texts, one a line.
+    ''' </summary>
+    Public Function Answering(ByVal Button As String, ByVal Action As Action) As String
+        Dim Seen As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 50}
+        AddHandler Closer.Tick,
+            Sub()
+                For Each Box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                    If TypeOf Box Is frmMain Or Not Box.Visible Then Continue For
+                    Dim Choice As Button = Box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = Button And b.Visible)
+                    If Choice Is Nothing Then Continue For
+                    Seen.Add(CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box)))
+                    Choice.PerformClick()
+                Next
+            End Sub
+        Closer.Start()
+        Try
+            Action()
+        Finally
+            Closer.Stop()
+            Closer.Dispose()
+        End Try
+        Return String.Join(vbLf, Seen)
+    End Function
+
+End Module
