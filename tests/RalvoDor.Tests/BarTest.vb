@@ -1,3 +1,6 @@
+' The modules keep their state in shared fields, so the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the program's own main form in a temporary folder holding the given INI files, and
 ''' answers the message boxes the jobs show.
@@ -21,6 +24,7 @@ Module BarTest
         ' The modules take these paths once per process, from the folder the program starts in.
         RecipeRows.BarINIfilename = Folder & "\Durbinsbar.ini"
         RecipeRows.UserINIfilename = Folder & "\Durbinsuser.ini"
+        GenUtils.StockHasBeenSaved = True
         Return Folder
     End Function
 
@@ -38,16 +42,17 @@ Module BarTest
     End Function
 
     ''' <summary>
-    ''' Runs Action and clicks Button on each message box it opens; returns their texts, one a line.
+    ''' Runs Action and, on each message box it opens, clicks the first of Buttons that the box
+    ''' has; returns their texts, one a line.
     ''' </summary>
-    Public Function Answering(ByVal Button As String, ByVal Action As Action) As String
+    Public Function Answering(ByVal Action As Action, ByVal ParamArray Buttons() As String) As String
         Dim Seen As New List(Of String)
         Dim Closer As New Timer With {.Interval = 50}
         AddHandler Closer.Tick,
             Sub()
                 For Each Box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                     If TypeOf Box Is frmMain Or Not Box.Visible Then Continue For
-                    Dim Choice As Button = Box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = Button And b.Visible)
+                    Dim Choice As Button = Box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) Buttons.Contains(b.Text) And b.Visible)
                     If Choice Is Nothing Then Continue For
                     Seen.Add(CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box)))
                     Choice.PerformClick()
@@ -64,3 +69,15 @@ Module BarTest
     End Function
 
 End Module
+
+''' <summary>Closes the main forms a test left open.</summary>
+Public MustInherit Class BarCase
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Bar As frmMain In Application.OpenForms.OfType(Of frmMain)().ToArray()
+            Bar.Dispose()
+        Next
+    End Sub
+
+End Class
