@@ -64,6 +64,8 @@ Partial Public Class frmMain
         cbLiquorName.Text = "<Any>"
         txtDrinkName.Text = "<Any>"
         txtMissing.Text = ""
+        txtFDType.Text = ""
+        lblFound.Text = ""
     End Sub
 
 #End Region

@@ -1,0 +1,120 @@
+Public Class SearchTests
+    Inherits BarCase
+
+    ' Stock: Vodka, Triple Sec, Orange Juice and Ice ticked; Gin, Cola and Red Wine not.
+    Private Const Book As String = SmallBar &
+        "[#1]" & vbLf & "Name=Screwdriver" & vbLf & "Type=C" & vbLf & "Vodka=2 oz" & vbLf & "Orange Juice=4 oz" & vbLf & "Instruction1=Stir." & vbLf &
+        "[#2]" & vbLf & "Name=Kamikaze" & vbLf & "Type=S" & vbLf & "Vodka=1 oz" & vbLf & "Triple Sec=1 oz" & vbLf &
+        "[#3]" & vbLf & "Name=Gin Fizz" & vbLf & "Type=C" & vbLf & "Gin=2 oz" & vbLf & "Orange Juice=1 oz" & vbLf &
+        "[#4]" & vbLf & "Name=Sangria" & vbLf & "Type=P" & vbLf & "Red Wine=1 bottle" & vbLf & "Orange Juice=1 cup" & vbLf & "Cola=1 cup" & vbLf &
+        "[#5]" & vbLf & "Name=Hot Gin" & vbLf & "Type=H" & vbLf & "Gin=2 oz" & vbLf & "Red Wine=2 oz" & vbLf & "Cola=1 oz" & vbLf & "Instruction1=Heat." & vbLf
+
+    ' An own drink, and a favourite copy of the Screwdriver.
+    Private Const Mine As String =
+        "[^0]" & vbLf & "Name=Orange Ice" & vbLf & "User=True" & vbLf & "Type=V" & vbLf & "Orange Juice =1 cup" & vbLf & "Ice =1 cup" & vbLf &
+        "[^1]" & vbLf & "Dupe=#1" & vbLf & "Favorite=True" & vbLf & "Name=Screwdriver" & vbLf & "Type=C" & vbLf & "Vodka=2 oz" & vbLf & "Orange Juice=4 oz" & vbLf
+
+    Private Bar As frmMain
+
+    Public Sub New()
+        Bar = OpenBar(Book, Mine)
+        Bar.TabControl1.SelectedIndex = 0
+    End Sub
+
+    Private Function Found() As String
+        Return String.Join(",", Bar.lbDrinkName.Items.Cast(Of String)())
+    End Function
+
+    <Fact>
+    Public Sub SearchByStockListsMakeableDrinksSortedAndShowsTheFirst()
+        Bar.btnSearch.PerformClick()
+        Assert.Equal("Kamikaze,Orange Ice,Screwdriver", Found())
+        Assert.Equal("3 Drinks Found.", Bar.lblFound.Text)
+        Assert.StartsWith("Kamikaze", Bar.txtRecipe.Text)
+        Assert.Equal("Shooter", Bar.txtFDType.Text)
+        Assert.Equal("", Bar.txtMissing.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MissingLimitsAndTypeFilterNarrowTheSearch()
+        Dim Expected As New Dictionary(Of RadioButton, String) From {
+            {Bar.rbMissLiq1, "Gin Fizz,Kamikaze,Orange Ice,Screwdriver"},
+            {Bar.rbMissLiq2, "Gin Fizz,Kamikaze,Orange Ice,Sangria,Screwdriver"},
+            {Bar.rbIgnoreStock, "Gin Fizz,Hot Gin,Kamikaze,Orange Ice,Sangria,Screwdriver"}}
+        For Each Limit In Expected
+            Limit.Key.Checked = True
+            Bar.btnSearch.PerformClick()
+            Assert.Equal(Limit.Value, Found())
+        Next
+        Bar.rbPunch.Checked = True
+        Bar.btnSearch.PerformClick()
+        Assert.Equal("Sangria", Found())
+        Assert.Equal("1 Drink Found.", Bar.lblFound.Text)
+
+        Bar.rbHot.Checked = True
+        Bar.rbMissLiq0.Checked = True
+        Assert.Equal("No recipes found that match your Stock On Hand", Answering(AddressOf Bar.btnSearch.PerformClick, "OK"))
+        Assert.Equal("0 Drinks Found.", Bar.lblFound.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SearchByIngredientListsTheDrinksUsingIt()
+        Bar.cbLiquorName.Text = "Gin"
+        Assert.Equal("<Any>", Bar.txtDrinkName.Text)
+        Bar.rbMissLiq1.Checked = True
+        Bar.btnSearch.PerformClick()
+        Assert.Equal("Gin Fizz", Found())
+        Bar.rbIgnoreStock.Checked = True
+        Bar.btnSearch.PerformClick()
+        Assert.Equal("Gin Fizz,Hot Gin", Found())
+
+        Bar.cbLiquorName.Text = "Cola"
+        Bar.rbMissLiq0.Checked = True
+        Assert.Equal("No drink using that ingredient was found.", Answering(AddressOf Bar.btnSearch.PerformClick, "OK"))
+    End Sub
+
+    <Fact>
+    Public Sub SearchByNameFindsPartOfANameInAnyCase()
+        Bar.cbLiquorName.Text = "Gin"
+        Bar.txtDrinkName.Focus()
+        Bar.txtDrinkName.Text = "r"
+        Assert.Equal("<Any>", Bar.cbLiquorName.Text)
+        Bar.btnSearch.PerformClick()
+        Assert.Equal("Screwdriver,Sangria,Orange Ice", Found())
+        Assert.StartsWith("Screwdriver", Bar.txtRecipe.Text)
+
+        Bar.txtDrinkName.Text = "zzz"
+        Assert.Equal("No drink of that name was found.", Answering(AddressOf Bar.btnSearch.PerformClick, "OK"))
+        Bar.txtDrinkName.Text = " "
+        Assert.Equal("Please select a single drink name.", Answering(AddressOf Bar.btnSearch.PerformClick, "OK"))
+    End Sub
+
+    <Fact>
+    Public Sub PickingARowShowsRecipeTypeAndMissingItems()
+        Bar.rbIgnoreStock.Checked = True
+        Bar.btnSearch.PerformClick()
+        Bar.lbDrinkName.SelectedIndex = 1
+        Assert.Equal("Hot Gin" & vbCrLf & vbCrLf & "Gin  ...  2 oz" & vbCrLf & "Red Wine  ...  2 oz" & vbCrLf & "Cola  ...  1 oz" & vbCrLf & vbCrLf & "Heat.", Bar.txtRecipe.Text)
+        Assert.Equal("Hot", Bar.txtFDType.Text)
+        Assert.Equal("Gin" & vbCrLf & "Red Wine" & vbCrLf & "Cola" & vbCrLf, Bar.txtMissing.Text)
+        Bar.lbDrinkName.SelectedIndex = 3
+        Assert.Equal("Non-Alcoholic", Bar.txtFDType.Text)
+        Assert.Equal("", Bar.txtMissing.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ResetClearsFieldsAndResults()
+        Bar.rbShots.Checked = True
+        Bar.btnSearch.PerformClick()
+        Bar.cbLiquorName.Text = "Gin"
+        Bar.btnReset.PerformClick()
+        Assert.Equal("", Found())
+        Assert.Equal({"<Any>", "<Any>", "", "", "", ""}, {Bar.cbLiquorName.Text, Bar.txtDrinkName.Text, Bar.txtRecipe.Text, Bar.txtFDType.Text, Bar.txtMissing.Text, Bar.lblFound.Text})
+        Assert.True(Bar.rbAllDrinks.Checked)
+
+        Bar.txtDrinkName.Text = "Gin"
+        Bar.rbHot.Focus()
+        Assert.Equal("<Any>", Bar.txtDrinkName.Text)
+    End Sub
+
+End Class
