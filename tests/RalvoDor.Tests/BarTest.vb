@@ -14,6 +14,19 @@ Module BarTest
         "[Wine]" & vbLf & "Red Wine=False" & vbLf &
         "[Miscellaneous]" & vbLf & "Ice=True" & vbLf
 
+    ' Stock: Vodka, Triple Sec, Orange Juice and Ice ticked; Gin, Cola and Red Wine not.
+    Public Const Book As String = SmallBar &
+        "[#1]" & vbLf & "Name=Screwdriver" & vbLf & "Type=C" & vbLf & "Vodka=2 oz" & vbLf & "Orange Juice=4 oz" & vbLf & "Instruction1=Stir." & vbLf &
+        "[#2]" & vbLf & "Name=Kamikaze" & vbLf & "Type=S" & vbLf & "Vodka=1 oz" & vbLf & "Triple Sec=1 oz" & vbLf &
+        "[#3]" & vbLf & "Name=Gin Fizz" & vbLf & "Type=C" & vbLf & "Gin=2 oz" & vbLf & "Orange Juice=1 oz" & vbLf &
+        "[#4]" & vbLf & "Name=Sangria" & vbLf & "Type=P" & vbLf & "Red Wine=1 bottle" & vbLf & "Orange Juice=1 cup" & vbLf & "Cola=1 cup" & vbLf &
+        "[#5]" & vbLf & "Name=Hot Gin" & vbLf & "Type=H" & vbLf & "Gin=2 oz" & vbLf & "Red Wine=2 oz" & vbLf & "Cola=1 oz" & vbLf & "Instruction1=Heat." & vbLf
+
+    ' An own drink, and a favourite copy of the Screwdriver.
+    Public Const Mine As String =
+        "[Settings]" & vbLf & "Next Number=2" & vbLf & "[^0]" & vbLf & "Name=Orange Ice" & vbLf & "User=True" & vbLf & "Type=V" & vbLf & "Orange Juice =1 cup" & vbLf & "Ice =1 cup" & vbLf &
+        "[^1]" & vbLf & "Dupe=#1" & vbLf & "Favorite=True" & vbLf & "Name=Screwdriver" & vbLf & "Type=C" & vbLf & "Vodka=2 oz" & vbLf & "Orange Juice=4 oz" & vbLf
+
     ''' <summary>Writes the files into a new folder and makes it the current one, as the program expects.</summary>
     Public Function NewBarFolder(ByVal BarIni As String, Optional ByVal UserIni As String = Nothing) As String
         Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "ralvodor-" & Guid.NewGuid().ToString("N"))

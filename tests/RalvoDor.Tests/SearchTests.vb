@@ -1,19 +1,6 @@
 Public Class SearchTests
     Inherits BarCase
 
-    ' Stock: Vodka, Triple Sec, Orange Juice and Ice ticked; Gin, Cola and Red Wine not.
-    Private Const Book As String = SmallBar &
-        "[#1]" & vbLf & "Name=Screwdriver" & vbLf & "Type=C" & vbLf & "Vodka=2 oz" & vbLf & "Orange Juice=4 oz" & vbLf & "Instruction1=Stir." & vbLf &
-        "[#2]" & vbLf & "Name=Kamikaze" & vbLf & "Type=S" & vbLf & "Vodka=1 oz" & vbLf & "Triple Sec=1 oz" & vbLf &
-        "[#3]" & vbLf & "Name=Gin Fizz" & vbLf & "Type=C" & vbLf & "Gin=2 oz" & vbLf & "Orange Juice=1 oz" & vbLf &
-        "[#4]" & vbLf & "Name=Sangria" & vbLf & "Type=P" & vbLf & "Red Wine=1 bottle" & vbLf & "Orange Juice=1 cup" & vbLf & "Cola=1 cup" & vbLf &
-        "[#5]" & vbLf & "Name=Hot Gin" & vbLf & "Type=H" & vbLf & "Gin=2 oz" & vbLf & "Red Wine=2 oz" & vbLf & "Cola=1 oz" & vbLf & "Instruction1=Heat." & vbLf
-
-    ' An own drink, and a favourite copy of the Screwdriver.
-    Private Const Mine As String =
-        "[^0]" & vbLf & "Name=Orange Ice" & vbLf & "User=True" & vbLf & "Type=V" & vbLf & "Orange Juice =1 cup" & vbLf & "Ice =1 cup" & vbLf &
-        "[^1]" & vbLf & "Dupe=#1" & vbLf & "Favorite=True" & vbLf & "Name=Screwdriver" & vbLf & "Type=C" & vbLf & "Vodka=2 oz" & vbLf & "Orange Juice=4 oz" & vbLf
-
     Private Bar As frmMain
 
     Public Sub New()
