@@ -162,6 +162,8 @@ Module MyDrinks
                     frmMain.rbMyFrozen.Checked = True
                 Case "V"
                     frmMain.rbMyVirgin.Checked = True
+                Case "P"
+                    frmMain.rbMyPunch.Checked = True
                 Case Else
                     frmMain.rbMyCocktail.Checked = True
             End Select
@@ -190,6 +192,7 @@ Module MyDrinks
                 End If
             Next
 
+            frmMain.cbAddToFavorites.Checked = MyEditIsAFavorite
             'Load the ingredients into lbxMyIngredientList
             TempArray = MyLimiter.Split("|")
             frmMain.lbxMyIngredientList.Items.Clear()

@@ -251,8 +251,9 @@ Partial Public Class frmMain
     Private Sub btnMyEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMyEdit.Click
         ' With nothing selected, editing falls back to entry 0, the new-drink slot.
         If lbxMyList.SelectedIndex < 0 Then lbxMyList.SelectedIndex = 0
-        MyDrinks.MyEditSetup()
+        ' Edit mode sets the new-drink defaults, so the drink is loaded after it.
         MyDrinks.MyDrinkEditMode()
+        MyDrinks.MyEditSetup()
     End Sub
     Private Sub btnMyClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMyClear.Click
         lbxMyList.SelectedIndex = 0
@@ -371,8 +372,8 @@ Partial Public Class frmMain
 
 #Region " MyDrinks - List Box Events "
     Private Sub lbxMyList_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxMyList.DoubleClick
-        MyDrinks.MyEditSetup()
         MyDrinks.MyDrinkEditMode()
+        MyDrinks.MyEditSetup()
     End Sub
 #End Region
 
