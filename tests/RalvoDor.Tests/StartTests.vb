@@ -1,4 +1,5 @@
 Public Class StartTests
+    Inherits BarCase
 
     ''' <summary>Runs the program's own Main on a thread of its own until its main form is shown, then closes it.</summary>
     Private Shared Function StartProgram() As Object()
@@ -28,6 +29,12 @@ Public Class StartTests
         Assert.Equal(New Object() {4, 2, True, False, 1, 1, True, "<Any>,Vodka,Gin,Triple Sec,Orange Juice,Cola,Red Wine,Ice", "<Any>"}, First)
         Assert.Contains("Instruct=Done", ReadIni("Durbinsbar.ini"))
         Assert.Equal(0, StartProgram()(0))
+    End Sub
+
+    <Fact>
+    Public Sub VisitWebsiteSaysWhenNoBrowserOpens()
+        Dim Bar As frmMain = OpenBar(SmallBar)
+        Assert.Equal("Unable to head to the bar.", Answering(AddressOf Bar.btnVisitDurbins.PerformClick, "OK"))
     End Sub
 
 End Class
