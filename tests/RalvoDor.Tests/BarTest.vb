@@ -50,6 +50,10 @@ Module BarTest
         Return Bar
     End Function
 
+    Public Function Listed(ByVal Box As ListBox) As String
+        Return String.Join(",", Box.Items.Cast(Of String)())
+    End Function
+
     Public Function ReadIni(ByVal Name As String) As String
         Return IO.File.ReadAllText(IO.Path.Combine(Environment.CurrentDirectory, Name))
     End Function

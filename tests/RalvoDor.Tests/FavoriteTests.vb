@@ -10,16 +10,12 @@ Public Class FavoriteTests
         Bar.btnSearch.PerformClick()
     End Sub
 
-    Private Function Favorites() As String
-        Return String.Join(",", Bar.lbxFavDrinks.Items.Cast(Of String)())
-    End Function
-
     <Fact>
     Public Sub AddingABookDrinkCopiesItOnceAndShowsIt()
         Bar.lbDrinkName.SelectedIndex = 0
         Bar.btnAddFav.PerformClick()
         Assert.Contains("[^2]" & Environment.NewLine & "Dupe=#3" & Environment.NewLine & "Favorite=True" & Environment.NewLine & "Name=Gin Fizz" & Environment.NewLine & "Type=C" & Environment.NewLine & "Gin=2 oz", ReadIni("Durbinsuser.ini"))
-        Assert.Equal("Gin Fizz,Screwdriver", Favorites())
+        Assert.Equal("Gin Fizz,Screwdriver", Listed(Bar.lbxFavDrinks))
         Assert.StartsWith("Gin Fizz" & vbCrLf & vbCrLf & "Gin  ...  2 oz", Bar.txtFavRecipe.Text)
         Assert.Equal("Cocktail", Bar.txtFavType.Text)
         Assert.Equal("Gin" & vbCrLf, Bar.txtFavMissing.Text)
@@ -27,7 +23,7 @@ Public Class FavoriteTests
         Assert.Equal("That recipe is already one of your favorites.", Answering(AddressOf Bar.btnAddFav.PerformClick, "OK"))
         Assert.DoesNotContain("[^3]", ReadIni("Durbinsuser.ini"))
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Gin Fizz,Kamikaze,Orange Ice,Screwdriver", String.Join(",", Bar.lbDrinkName.Items.Cast(Of String)()))
+        Assert.Equal("Gin Fizz,Kamikaze,Orange Ice,Screwdriver", Listed(Bar.lbDrinkName))
     End Sub
 
     <Fact>
@@ -38,7 +34,7 @@ Public Class FavoriteTests
         Assert.Equal("True", IniUtil.sGetINI(RecipeRows.UserINIfilename, "^0", "Favorite", "?"))
         Bar.lbDrinkName.SelectedIndex = 1
         Bar.btnAddFav.PerformClick()
-        Assert.Equal("Kamikaze,Orange Ice,Screwdriver", Favorites())
+        Assert.Equal("Kamikaze,Orange Ice,Screwdriver", Listed(Bar.lbxFavDrinks))
         Bar.lbxFavDrinks.SelectedIndex = 1
         Assert.Equal("Non-Alcoholic", Bar.txtFavType.Text)
     End Sub
@@ -54,7 +50,7 @@ Public Class FavoriteTests
         Bar.TabControl1.SelectedIndex = 2
         Bar.lbxFavDrinks.SelectedIndex = 0
         Bar.btnFavRemove.PerformClick()
-        Assert.Equal("", Favorites())
+        Assert.Equal("", Listed(Bar.lbxFavDrinks))
         Assert.Equal("?", IniUtil.sGetINI(RecipeRows.UserINIfilename, "^1", "Favorite", "?"))
     End Sub
 

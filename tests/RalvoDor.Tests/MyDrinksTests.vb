@@ -10,10 +10,6 @@ Public Class MyDrinksTests
         Bar.TabControl1.SelectedIndex = 3
     End Sub
 
-    Private Function MyList() As String
-        Return String.Join(",", Bar.lbxMyList.Items.Cast(Of String)())
-    End Function
-
     Private Sub AddIngredient(ByVal Ingredient As String, ByVal Amount As String)
         Bar.cbxMyIngredient.Text = Ingredient
         Bar.txtMyAmount.Text = Amount
@@ -22,7 +18,7 @@ Public Class MyDrinksTests
 
     <Fact>
     Public Sub NewDrinkIsSavedAndFoundInSearches()
-        Assert.Equal("<New>,Orange Ice,Party Bowl", MyList())
+        Assert.Equal("<New>,Orange Ice,Party Bowl", Listed(Bar.lbxMyList))
         Assert.False(Bar.btnMySave.Enabled)
         Bar.btnFavNew.PerformClick()
         Bar.txtMyDrinkName.Text = "Vodka Cola"
@@ -35,19 +31,19 @@ Public Class MyDrinksTests
         Bar.btnMySave.PerformClick()
         Assert.Contains("Name=Vodka Cola" & Environment.NewLine & "User=True" & Environment.NewLine & "Favorite=True" & Environment.NewLine & "Type=S" & Environment.NewLine &
                         "Vodka =1 oz" & Environment.NewLine & "Cola =2 oz" & Environment.NewLine & "Instruction0=Shake " & Environment.NewLine & "Instruction2=Serve", ReadIni("Durbinsuser.ini"))
-        Assert.Equal("<New>,Orange Ice,Party Bowl,Vodka Cola", MyList())
-        Assert.Equal("Screwdriver,Vodka Cola", String.Join(",", Bar.lbxFavDrinks.Items.Cast(Of String)()))
+        Assert.Equal("<New>,Orange Ice,Party Bowl,Vodka Cola", Listed(Bar.lbxMyList))
+        Assert.Equal("Screwdriver,Vodka Cola", Listed(Bar.lbxFavDrinks))
 
         Bar.TabControl1.SelectedIndex = 0
         Bar.rbShots.Checked = True
         Bar.rbMissLiq1.Checked = True
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Kamikaze,Vodka Cola", String.Join(",", Bar.lbDrinkName.Items.Cast(Of String)()))
+        Assert.Equal("Kamikaze,Vodka Cola", Listed(Bar.lbDrinkName))
         Bar.lbDrinkName.SelectedIndex = 1
         Assert.Equal("Cola" & vbCrLf, Bar.txtMissing.Text)
         Bar.cbLiquorName.Text = "Cola"
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Vodka Cola", String.Join(",", Bar.lbDrinkName.Items.Cast(Of String)()))
+        Assert.Equal("Vodka Cola", Listed(Bar.lbDrinkName))
     End Sub
 
     <Fact>
@@ -57,12 +53,12 @@ Public Class MyDrinksTests
         Assert.Equal("Party Bowl", Bar.txtMyDrinkName.Text)
         Assert.True(Bar.rbMyPunch.Checked)
         Assert.False(Bar.cbAddToFavorites.Checked)
-        Assert.Equal("Gin=1 oz", String.Join(",", Bar.lbxMyIngredientList.Items.Cast(Of String)()))
+        Assert.Equal("Gin=1 oz", Listed(Bar.lbxMyIngredientList))
         Assert.Equal("Mix" & vbNewLine, Bar.txtMyInstructions.Text)
         Bar.txtMyDrinkName.Text = "Party Bowl Two"
         Bar.btnMySave.PerformClick()
         Assert.Contains("[^5]" & Environment.NewLine & "Name=Party Bowl Two" & Environment.NewLine & "User=True" & Environment.NewLine & "Type=P" & Environment.NewLine & "Gin=1 oz", ReadIni("Durbinsuser.ini"))
-        Assert.Equal("<New>,Orange Ice,Party Bowl Two", MyList())
+        Assert.Equal("<New>,Orange Ice,Party Bowl Two", Listed(Bar.lbxMyList))
     End Sub
 
     <Fact>
@@ -97,10 +93,10 @@ Public Class MyDrinksTests
         Assert.Equal("", Answering(AddressOf Bar.btnMyDelete.PerformClick, "Yes"))
         Bar.lbxMyList.SelectedIndex = 1
         Assert.Equal("Are you sure you want to delete your Orange Ice recipe?", Answering(AddressOf Bar.btnMyDelete.PerformClick, "No"))
-        Assert.Equal("<New>,Orange Ice,Party Bowl", MyList())
+        Assert.Equal("<New>,Orange Ice,Party Bowl", Listed(Bar.lbxMyList))
         Bar.lbxMyList.SelectedIndex = 1
         Answering(AddressOf Bar.btnMyDelete.PerformClick, "Yes")
-        Assert.Equal("<New>,Party Bowl", MyList())
+        Assert.Equal("<New>,Party Bowl", Listed(Bar.lbxMyList))
         Assert.DoesNotContain("Orange Ice", ReadIni("Durbinsuser.ini"))
         Bar.TabControl1.SelectedIndex = 0
         Bar.rbVirgin.Checked = True

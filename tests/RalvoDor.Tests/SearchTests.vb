@@ -8,14 +8,10 @@ Public Class SearchTests
         Bar.TabControl1.SelectedIndex = 0
     End Sub
 
-    Private Function Found() As String
-        Return String.Join(",", Bar.lbDrinkName.Items.Cast(Of String)())
-    End Function
-
     <Fact>
     Public Sub SearchByStockListsMakeableDrinksSortedAndShowsTheFirst()
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Kamikaze,Orange Ice,Screwdriver", Found())
+        Assert.Equal("Kamikaze,Orange Ice,Screwdriver", Listed(Bar.lbDrinkName))
         Assert.Equal("3 Drinks Found.", Bar.lblFound.Text)
         Assert.StartsWith("Kamikaze", Bar.txtRecipe.Text)
         Assert.Equal("Shooter", Bar.txtFDType.Text)
@@ -31,11 +27,11 @@ Public Class SearchTests
         For Each Limit In Expected
             Limit.Key.Checked = True
             Bar.btnSearch.PerformClick()
-            Assert.Equal(Limit.Value, Found())
+            Assert.Equal(Limit.Value, Listed(Bar.lbDrinkName))
         Next
         Bar.rbPunch.Checked = True
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Sangria", Found())
+        Assert.Equal("Sangria", Listed(Bar.lbDrinkName))
         Assert.Equal("1 Drink Found.", Bar.lblFound.Text)
 
         Bar.rbHot.Checked = True
@@ -50,10 +46,10 @@ Public Class SearchTests
         Assert.Equal("<Any>", Bar.txtDrinkName.Text)
         Bar.rbMissLiq1.Checked = True
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Gin Fizz", Found())
+        Assert.Equal("Gin Fizz", Listed(Bar.lbDrinkName))
         Bar.rbIgnoreStock.Checked = True
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Gin Fizz,Hot Gin", Found())
+        Assert.Equal("Gin Fizz,Hot Gin", Listed(Bar.lbDrinkName))
 
         Bar.cbLiquorName.Text = "Cola"
         Bar.rbMissLiq0.Checked = True
@@ -67,7 +63,7 @@ Public Class SearchTests
         Bar.txtDrinkName.Text = "r"
         Assert.Equal("<Any>", Bar.cbLiquorName.Text)
         Bar.btnSearch.PerformClick()
-        Assert.Equal("Screwdriver,Sangria,Orange Ice", Found())
+        Assert.Equal("Screwdriver,Sangria,Orange Ice", Listed(Bar.lbDrinkName))
         Assert.StartsWith("Screwdriver", Bar.txtRecipe.Text)
 
         Bar.txtDrinkName.Text = "zzz"
@@ -95,7 +91,7 @@ Public Class SearchTests
         Bar.btnSearch.PerformClick()
         Bar.cbLiquorName.Text = "Gin"
         Bar.btnReset.PerformClick()
-        Assert.Equal("", Found())
+        Assert.Equal("", Listed(Bar.lbDrinkName))
         Assert.Equal({"<Any>", "<Any>", "", "", "", ""}, {Bar.cbLiquorName.Text, Bar.txtDrinkName.Text, Bar.txtRecipe.Text, Bar.txtFDType.Text, Bar.txtMissing.Text, Bar.lblFound.Text})
         Assert.True(Bar.rbAllDrinks.Checked)
 
