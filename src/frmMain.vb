@@ -156,7 +156,9 @@ Partial Public Class frmMain
         Dim DisplayString As String
         Dim Splitter() As String
         ' Entries are "name~position", and the list rows are in the same order as
-        ' MainRecipeSortArray, so the row index picks the array entry.
+        ' MainRecipeSortArray, so the row index picks the array entry. Clearing the list can raise
+        ' this with no row selected.
+        If lbDrinkName.SelectedIndex < 0 Then Exit Sub
         DisplayString = RecipeRows.MainRecipeSortArray(lbDrinkName.SelectedIndex)   'Main sort array holds drink position
         Splitter = DisplayString.Split("~")
         RecipeRows.DisplayRecipe(Splitter(1))
@@ -211,6 +213,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lbxFavDrinks_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxFavDrinks.SelectedIndexChanged
+        If lbxFavDrinks.SelectedIndex < 0 Then Exit Sub
         GenUtils.DisplaySelectedFavorite(lbxFavDrinks.SelectedIndex)
     End Sub
     Private Sub btnFavRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFavRemove.Click
@@ -468,6 +471,7 @@ Partial Public Class frmMain
 
     Private Sub lbxMyList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxMyList.SelectedIndexChanged
         'Display the selected drink and recipe from the MyDrink pages listbox
+        If lbxMyList.SelectedIndex < 0 Then Exit Sub
         MyDrinks.DisplayMyRecipe()
     End Sub
 

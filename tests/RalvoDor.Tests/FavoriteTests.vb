@@ -48,6 +48,7 @@ Public Class FavoriteTests
     <Fact>
     Public Sub RemovingAFavoriteTakesItOffTheList()
         Bar.TabControl1.SelectedIndex = 2
+        Bar.lbxFavDrinks.ClearSelected()
         Bar.lbxFavDrinks.SelectedIndex = 0
         Bar.btnFavRemove.PerformClick()
         Assert.Equal("", Listed(Bar.lbxFavDrinks))

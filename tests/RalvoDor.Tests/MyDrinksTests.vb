@@ -90,6 +90,8 @@ Public Class MyDrinksTests
     <Fact>
     Public Sub DeleteAsksAndRemovesTheDrinkEverywhere()
         Bar.lbxMyList.SelectedIndex = 0
+        Bar.lbxMyList.ClearSelected()
+        Bar.lbxMyList.SelectedIndex = 0
         Assert.Equal("", Answering(AddressOf Bar.btnMyDelete.PerformClick, "Yes"))
         Bar.lbxMyList.SelectedIndex = 1
         Assert.Equal("Are you sure you want to delete your Orange Ice recipe?", Answering(AddressOf Bar.btnMyDelete.PerformClick, "No"))

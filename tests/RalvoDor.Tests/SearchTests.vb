@@ -89,6 +89,8 @@ Public Class SearchTests
     Public Sub ResetClearsFieldsAndResults()
         Bar.rbShots.Checked = True
         Bar.btnSearch.PerformClick()
+        ' As .NET's Items.Clear does first: the pick is raised with no row.
+        Bar.lbDrinkName.ClearSelected()
         Bar.cbLiquorName.Text = "Gin"
         Bar.btnReset.PerformClick()
         Assert.Equal("", Listed(Bar.lbDrinkName))
