@@ -255,7 +255,7 @@ Module RecipeRows
                 RecipeLine = RawSortLine.Split(Chr(126))
                 frmMain.lbDrinkName.Items.Add(RecipeLine(0))
             Next
-            DisplayRecipe(MainRecipeSortArray(0))
+            DisplayRecipe(MainRecipeSortArray(0).Split(Chr(126))(1))
             frmMain.lbDrinkName.SetSelected(0, True)
             frmMain.lbDrinkName.Focus()
         Else
@@ -406,7 +406,7 @@ Module RecipeRows
             Dim x As String
             x = MainRecipeSortArray(0)
             Dim z() As String = x.Split(Chr(126))
-            DisplayRecipe(z(0))
+            DisplayRecipe(z(1))
             frmMain.lbDrinkName.SetSelected(0, True)
             frmMain.lbDrinkName.Focus()
         Else
@@ -588,7 +588,7 @@ Module RecipeRows
         If MainRecipeSortLine <> "" Then
             drinkname = MainRecipeSortArray(0)
             Dim z() As String = drinkname.Split(Chr(126))
-            DisplayRecipe(z(0))
+            DisplayRecipe(z(1))
             frmMain.lbDrinkName.SetSelected(0, True)
             frmMain.lbDrinkName.Focus()
         Else
