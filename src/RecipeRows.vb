@@ -485,7 +485,7 @@ Module RecipeRows
                     If KeyList(li) = Ingredient Then
                         keyfound = 1
                     End If
-                    If KeyList(li) = "Name" Or KeyList(li) = "Type" Or KeyList(li).Contains("Instruction") Then
+                    If KeyList(li) = "Name" Or KeyList(li) = "Type" Or KeyList(li).Contains("Instruction") Or KeyList(li) = "Favorite" Then
                         Continue For
                     End If
                     If Not StockKey.Contains(KeyList(li) & "|") Then
@@ -536,7 +536,7 @@ Module RecipeRows
                         keyfound = 1
                     End If
                     If KeyList(li) = "Dupe" Then
-                        j = 100
+                        j = missingLiquorLimit + 1
                         Exit For
                     End If
                     If KeyList(li) = "Name" Or KeyList(li) = "Type" Or KeyList(li) = "User" Or KeyList(li) = "Favorite" Or KeyList(li).Contains("Instruction") Then

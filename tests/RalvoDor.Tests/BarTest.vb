@@ -14,10 +14,11 @@ Module BarTest
         "[Wine]" & vbLf & "Red Wine=False" & vbLf &
         "[Miscellaneous]" & vbLf & "Ice=True" & vbLf
 
-    ' Stock: Vodka, Triple Sec, Orange Juice and Ice ticked; Gin, Cola and Red Wine not.
+    ' Stock: Vodka, Triple Sec, Orange Juice and Ice ticked; Gin, Cola and Red Wine not. The
+    ' Kamikaze carries a Favorite flag, which is no ingredient.
     Public Const Book As String = SmallBar &
         "[#1]" & vbLf & "Name=Screwdriver" & vbLf & "Type=C" & vbLf & "Vodka=2 oz" & vbLf & "Orange Juice=4 oz" & vbLf & "Instruction1=Stir." & vbLf &
-        "[#2]" & vbLf & "Name=Kamikaze" & vbLf & "Type=S" & vbLf & "Vodka=1 oz" & vbLf & "Triple Sec=1 oz" & vbLf &
+        "[#2]" & vbLf & "Name=Kamikaze" & vbLf & "Type=S" & vbLf & "Vodka=1 oz" & vbLf & "Triple Sec=1 oz" & vbLf & "Favorite=True" & vbLf &
         "[#3]" & vbLf & "Name=Gin Fizz" & vbLf & "Type=C" & vbLf & "Gin=2 oz" & vbLf & "Orange Juice=1 oz" & vbLf &
         "[#4]" & vbLf & "Name=Sangria" & vbLf & "Type=P" & vbLf & "Red Wine=1 bottle" & vbLf & "Orange Juice=1 cup" & vbLf & "Cola=1 cup" & vbLf &
         "[#5]" & vbLf & "Name=Hot Gin" & vbLf & "Type=H" & vbLf & "Gin=2 oz" & vbLf & "Red Wine=2 oz" & vbLf & "Cola=1 oz" & vbLf & "Instruction1=Heat." & vbLf

@@ -50,9 +50,12 @@ Public Class SearchTests
         Bar.rbIgnoreStock.Checked = True
         Bar.btnSearch.PerformClick()
         Assert.Equal("Gin Fizz,Hot Gin", Listed(Bar.lbDrinkName))
+        Bar.rbMissLiq0.Checked = True
+        Bar.cbLiquorName.Text = "Vodka"
+        Bar.btnSearch.PerformClick()
+        Assert.Equal("Kamikaze,Screwdriver", Listed(Bar.lbDrinkName))
 
         Bar.cbLiquorName.Text = "Cola"
-        Bar.rbMissLiq0.Checked = True
         Assert.Equal("No drink using that ingredient was found.", Answering(AddressOf Bar.btnSearch.PerformClick, "OK"))
     End Sub
 
