@@ -11,9 +11,9 @@ Module RecipeRows
     Public BarINIfilename As String = My.Computer.FileSystem.CurrentDirectory & "\Durbinsbar.ini"
     Public UserINIfilename As String = My.Computer.FileSystem.CurrentDirectory & "\Durbinsuser.ini"
     ''' <summary>
-    ''' Chr(126) is "~", the separator between a drink name and its section in MainRecipeSortLine.
+    ''' "~" is the separator between a drink name and its section in MainRecipeSortLine.
     ''' </summary>
-    Private recsep As Char = Chr(126)
+    Private recsep As Char = "~"c
 
     Public SectionListString As String
     Public SectionList As String()
@@ -33,14 +33,12 @@ Module RecipeRows
         Dim INIRecipeComp As String
         Dim sections() As String
         Dim x As Integer
-        Dim noField As String = Nothing
         RecipeTable = ""
 
-        sectionText = IniUtil.sGetINI(BarINIfilename, noField, noField, "?")
-        sections = sectionText.Split(noField)
+        sectionText = IniUtil.sGetINI(BarINIfilename, NullField, NullField, "?")
+        sections = sectionText.Split(NullField)
         x = sections.Length - 1
         name = ""
-        Dim componentCount As Integer = 0
         For i = 0 To x
             ' Section names containing "#" are standard recipes. DisplayRecipe uses the same "#"
             ' test to pick the file, so user section names must not contain "#".
@@ -55,8 +53,8 @@ Module RecipeRows
 
             End If
         Next
-        sectionText = IniUtil.sGetINI(UserINIfilename, noField, noField, "?")
-        sections = sectionText.Split(noField)
+        sectionText = IniUtil.sGetINI(UserINIfilename, NullField, NullField, "?")
+        sections = sectionText.Split(NullField)
         x = sections.Length - 1
         For i = 0 To x
             If sections(i).Contains("^") Then
@@ -92,11 +90,9 @@ Module RecipeRows
     Public Sub GeneralSearch()
 
         Dim i As Integer
-        Dim x As Integer = RecipeMaxCount - 1
         Dim SearchType As Char
-        Dim IniCount As String
         Dim IniType As String
-        Dim sectionIndex As String
+        Dim sectionName As String
 
         MainRecipeSortLine = ""
 
@@ -115,28 +111,26 @@ Module RecipeRows
 
         ' A space means no type filter. The codes below match the Type values that DisplayRecipe
         ' decodes: C, F, H, S, V, P.
-        SearchType = Chr(32)
+        SearchType = " "c
 
         Dim li, j As Integer
-        Dim IniRecipeLine, IniRecipeComp, componentIndex As String
-        Dim drinkname, IniDrinkName, IniSectionIndex As String
-        Dim DrinkType As String
+        Dim IniDrinkName As String
 
         ' Limits the search to the type of drink selected (or Blank for all types)
 
         Select Case True
             Case frmMain.rbCocktails.Checked = True
-                SearchType = Chr(67)
+                SearchType = "C"c
             Case frmMain.rbFrozen.Checked = True
-                SearchType = Chr(70)
+                SearchType = "F"c
             Case frmMain.rbHot.Checked = True
-                SearchType = Chr(72)
+                SearchType = "H"c
             Case frmMain.rbShots.Checked = True
-                SearchType = Chr(83)
+                SearchType = "S"c
             Case frmMain.rbVirgin.Checked = True
-                SearchType = Chr(86)
+                SearchType = "V"c
             Case frmMain.rbPunch.Checked = True
-                SearchType = Chr(80)
+                SearchType = "P"c
         End Select
 
         '========== Processes all Normal Recipes ================================
@@ -147,8 +141,8 @@ Module RecipeRows
             li = 0
             j = 0
             If SectionList(i).Contains("#") Then
-                sectionIndex = SectionList(i)
-                KeyListString = IniUtil.sGetINI(BarINIfilename, sectionIndex, NullField, "?")
+                sectionName = SectionList(i)
+                KeyListString = IniUtil.sGetINI(BarINIfilename, sectionName, NullField, "?")
                 KeyList = KeyListString.Split(NullField)
                 For li = 0 To KeyList.Length - 1
                     ' Every key not skipped here is treated as an ingredient, so any new
@@ -163,9 +157,8 @@ Module RecipeRows
                 Next
 
 
-                IniSectionIndex = SectionList(i)
-                IniType = IniUtil.sGetINI(BarINIfilename, IniSectionIndex, "Type", "?")
-                If SearchType <> Chr(32) Then
+                IniType = IniUtil.sGetINI(BarINIfilename, sectionName, "Type", "?")
+                If SearchType <> " "c Then
                     If IniType <> SearchType Then
                         ' A wrong type pushes j past the limit, so the single limit test below
                         ' also excludes it.
@@ -182,9 +175,8 @@ Module RecipeRows
                     If MainRecipeSortLine > "" Then
                         blank = "|"
                     End If
-                    IniSectionIndex = SectionList(i)
-                    IniDrinkName = IniUtil.sGetINI(BarINIfilename, IniSectionIndex, "Name", "?")
-                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & Chr(126) & IniSectionIndex
+                    IniDrinkName = IniUtil.sGetINI(BarINIfilename, sectionName, "Name", "?")
+                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & recsep & sectionName
                 End If
 
             End If
@@ -200,8 +192,8 @@ Module RecipeRows
             j = 0
             ' User sections are marked by "^" in the section name.
             If SectionList(i).Contains("^") Then
-                sectionIndex = SectionList(i)
-                KeyListString = IniUtil.sGetINI(UserINIfilename, sectionIndex, NullField, "?")
+                sectionName = SectionList(i)
+                KeyListString = IniUtil.sGetINI(UserINIfilename, sectionName, NullField, "?")
                 KeyList = KeyListString.Split(NullField)
                 For li = 0 To KeyList.Length - 1
                     If KeyList(li) = "Dupe" Then
@@ -219,9 +211,8 @@ Module RecipeRows
                 Next
 
 
-                IniSectionIndex = SectionList(i)
-                IniType = IniUtil.sGetINI(UserINIfilename, IniSectionIndex, "Type", "?")
-                If SearchType <> Chr(32) Then
+                IniType = IniUtil.sGetINI(UserINIfilename, sectionName, "Type", "?")
+                If SearchType <> " "c Then
                     If IniType <> SearchType Then
                         j = missingLiquorLimit + 1
                     End If
@@ -234,28 +225,25 @@ Module RecipeRows
                     If MainRecipeSortLine > "" Then
                         blank = "|"
                     End If
-                    IniSectionIndex = SectionList(i)
-                    IniDrinkName = IniUtil.sGetINI(UserINIfilename, IniSectionIndex, "Name", "?")
-                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & Chr(126) & IniSectionIndex
+                    IniDrinkName = IniUtil.sGetINI(UserINIfilename, sectionName, "Name", "?")
+                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & recsep & sectionName
                 End If
 
             End If
         Next
 
         If MainRecipeSortLine <> "" Then
-            MainRecipeSortArray = MainRecipeSortLine.Split(Chr(124))
-            Dim RawSortLine As String
+            MainRecipeSortArray = MainRecipeSortLine.Split("|"c)
             ' Each entry starts with the drink name, so sorting the entries orders them by name,
             ' e.g. "Margarita~#12" before "Mojito~^3".
             Array.Sort(MainRecipeSortArray)
-            Dim RecipeLine() As String
+            Dim entryParts() As String
             For i = 0 To MainRecipeSortArray.Length - 1
-                RawSortLine = MainRecipeSortArray(i)
                 ' Index 0 is the display name and index 1 is the section.
-                RecipeLine = RawSortLine.Split(Chr(126))
-                frmMain.lbDrinkName.Items.Add(RecipeLine(0))
+                entryParts = MainRecipeSortArray(i).Split(recsep)
+                frmMain.lbDrinkName.Items.Add(entryParts(0))
             Next
-            DisplayRecipe(MainRecipeSortArray(0).Split(Chr(126))(1))
+            DisplayRecipe(MainRecipeSortArray(0).Split(recsep)(1))
             frmMain.lbDrinkName.SetSelected(0, True)
             frmMain.lbDrinkName.Focus()
         Else
@@ -272,17 +260,17 @@ Module RecipeRows
         Dim f As Integer
         Dim key As String
         Dim drinksection As String = DisplayRecipeSection
-        Dim section As String
+        Dim iniFile As String
         If drinksection.Contains("#") Then
-            section = BarINIfilename
+            iniFile = BarINIfilename
         Else
-            section = UserINIfilename
+            iniFile = UserINIfilename
         End If
 
         frmMain.txtMissing.Text = ""
         frmMain.txtRecipe.Text = ""
 
-        KeyListString = IniUtil.sGetINI(section, DisplayRecipeSection, NullField, "?")
+        KeyListString = IniUtil.sGetINI(iniFile, DisplayRecipeSection, NullField, "?")
         KeyList = KeyListString.Split(NullField)
 
         For f = 0 To KeyList.Length - 1
@@ -290,7 +278,7 @@ Module RecipeRows
                 Continue For
             End If
             key = KeyList(f)
-            Dim value As String = IniUtil.sGetINI(section, DisplayRecipeSection, key, "?")
+            Dim value As String = IniUtil.sGetINI(iniFile, DisplayRecipeSection, key, "?")
 
             If key = "Name" Then
                 ' This assignment replaces the text, so anything added for keys before Name is
@@ -351,7 +339,7 @@ Module RecipeRows
         MainRecipeSortLine = ""
         Dim i As Integer
         Dim section As String
-        Dim DrinkSectionName As String
+        Dim IniDrinkName As String
         Dim drinknameuc As String
         Dim blank As String = ""
         SectionListString = IniUtil.sGetINI(BarINIfilename, NullField, NullField, "?")
@@ -361,13 +349,13 @@ Module RecipeRows
                 Continue For
             End If
             section = SectionList(i)
-            DrinkSectionName = IniUtil.sGetINI(BarINIfilename, section, "Name", "?")
-            drinknameuc = DrinkSectionName.ToUpper
+            IniDrinkName = IniUtil.sGetINI(BarINIfilename, section, "Name", "?")
+            drinknameuc = IniDrinkName.ToUpper
             If drinknameuc.Contains(drinkname) Then
                 If MainRecipeSortLine <> "" Then
                     blank = "|"
                 End If
-                MainRecipeSortLine = MainRecipeSortLine & blank & DrinkSectionName & Chr(126) & SectionList(i)
+                MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & recsep & SectionList(i)
             End If
         Next
         SectionListString = IniUtil.sGetINI(UserINIfilename, NullField, NullField, "?")
@@ -385,27 +373,24 @@ Module RecipeRows
             If dupetest <> "?" Then
                 Continue For
             End If
-            DrinkSectionName = IniUtil.sGetINI(UserINIfilename, section, "Name", "?")
-            drinknameuc = DrinkSectionName.ToUpper
+            IniDrinkName = IniUtil.sGetINI(UserINIfilename, section, "Name", "?")
+            drinknameuc = IniDrinkName.ToUpper
             If drinknameuc.Contains(drinkname) Then
                 If MainRecipeSortLine <> "" Then
                     blank = "|"
                 End If
-                MainRecipeSortLine = MainRecipeSortLine & blank & DrinkSectionName & Chr(126) & SectionList(i)
+                MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & recsep & SectionList(i)
             End If
         Next
         If MainRecipeSortLine <> "" Then
             ' Unlike the other searches, these results are not sorted and keep file order:
             ' standard recipes first, then user recipes.
-            MainRecipeSortArray = MainRecipeSortLine.Split(Chr(124))
+            MainRecipeSortArray = MainRecipeSortLine.Split("|"c)
             For i = 0 To MainRecipeSortArray.Length - 1
-                Dim RawSortLine As String = MainRecipeSortArray(i)
-                Dim RecipeLine() As String = RawSortLine.Split(Chr(126))
-                frmMain.lbDrinkName.Items.Add(RecipeLine(0))
+                Dim entryParts() As String = MainRecipeSortArray(i).Split(recsep)
+                frmMain.lbDrinkName.Items.Add(entryParts(0))
             Next
-            Dim x As String
-            x = MainRecipeSortArray(0)
-            Dim z() As String = x.Split(Chr(126))
+            Dim z() As String = MainRecipeSortArray(0).Split(recsep)
             DisplayRecipe(z(1))
             frmMain.lbDrinkName.SetSelected(0, True)
             frmMain.lbDrinkName.Focus()
@@ -421,11 +406,9 @@ Module RecipeRows
     Public Sub SearchByIngredient(ByVal Ingredient)
 
         Dim i As Integer
-        Dim x As Integer = RecipeMaxCount - 1
         Dim SearchType As Char
-        Dim IniCount As String
         Dim IniType As String
-        Dim sectionIndex As String
+        Dim sectionName As String
 
         MainRecipeSortLine = ""
 
@@ -444,28 +427,26 @@ Module RecipeRows
             missingLiquorLimit = 100
         End If
 
-        SearchType = Chr(32)
+        SearchType = " "c
 
         Dim li, j, keyfound As Integer
-        Dim IniRecipeLine, IniRecipeComp, componentIndex As String
-        Dim drinkname, IniDrinkName, IniSectionIndex As String
-        Dim DrinkType As String
+        Dim IniDrinkName As String
 
         ' Limits the search to the type of drink selected (or Blank for all types)
 
         Select Case True
             Case frmMain.rbCocktails.Checked = True
-                SearchType = Chr(67)
+                SearchType = "C"c
             Case frmMain.rbFrozen.Checked = True
-                SearchType = Chr(70)
+                SearchType = "F"c
             Case frmMain.rbHot.Checked = True
-                SearchType = Chr(72)
+                SearchType = "H"c
             Case frmMain.rbShots.Checked = True
-                SearchType = Chr(83)
+                SearchType = "S"c
             Case frmMain.rbVirgin.Checked = True
-                SearchType = Chr(86)
+                SearchType = "V"c
             Case frmMain.rbPunch.Checked = True
-                SearchType = Chr(80)
+                SearchType = "P"c
         End Select
 
         '========== Processes all Normal Recipes ================================
@@ -476,8 +457,8 @@ Module RecipeRows
             j = 0
             keyfound = 0
             If SectionList(i).Contains("#") Then
-                sectionIndex = SectionList(i)
-                KeyListString = IniUtil.sGetINI(BarINIfilename, sectionIndex, NullField, "?")
+                sectionName = SectionList(i)
+                KeyListString = IniUtil.sGetINI(BarINIfilename, sectionName, NullField, "?")
                 KeyList = KeyListString.Split(NullField)
                 For li = 0 To KeyList.Length - 1
                     ' The match is tested before the skip list, so a match on a non-ingredient key
@@ -494,9 +475,8 @@ Module RecipeRows
                 Next
 
 
-                IniSectionIndex = SectionList(i)
-                IniType = IniUtil.sGetINI(BarINIfilename, IniSectionIndex, "Type", "?")
-                If SearchType <> Chr(32) Then
+                IniType = IniUtil.sGetINI(BarINIfilename, sectionName, "Type", "?")
+                If SearchType <> " "c Then
                     If IniType <> SearchType Then
                         j = missingLiquorLimit + 1
                     End If
@@ -505,15 +485,14 @@ Module RecipeRows
 
                 ' Limits the search to the number of ingredients they are missing
                 If keyfound > 0 And j <= missingLiquorLimit Then
-                    IniSectionIndex = SectionList(i)
-                    IniDrinkName = IniUtil.sGetINI(BarINIfilename, IniSectionIndex, "Name", "?")
+                    IniDrinkName = IniUtil.sGetINI(BarINIfilename, sectionName, "Name", "?")
                     Dim blank As String
                     If MainRecipeSortLine = "" Then
                         blank = ""
                     Else
                         blank = "|"
                     End If
-                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & Chr(126) & IniSectionIndex
+                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & recsep & sectionName
 
                 End If
 
@@ -528,8 +507,8 @@ Module RecipeRows
             j = 0
             keyfound = 0
             If SectionList(i).Contains("^") Then
-                sectionIndex = SectionList(i)
-                KeyListString = IniUtil.sGetINI(UserINIfilename, sectionIndex, NullField, "?")
+                sectionName = SectionList(i)
+                KeyListString = IniUtil.sGetINI(UserINIfilename, sectionName, NullField, "?")
                 KeyList = KeyListString.Split(NullField)
                 For li = 0 To KeyList.Length - 1
                     If KeyList(li) = Ingredient Then
@@ -548,9 +527,8 @@ Module RecipeRows
                 Next
 
 
-                IniSectionIndex = SectionList(i)
-                IniType = IniUtil.sGetINI(UserINIfilename, IniSectionIndex, "Type", "?")
-                If SearchType <> Chr(32) Then
+                IniType = IniUtil.sGetINI(UserINIfilename, sectionName, "Type", "?")
+                If SearchType <> " "c Then
                     If IniType <> SearchType Then
                         j = missingLiquorLimit + 1
                     End If
@@ -559,15 +537,14 @@ Module RecipeRows
 
                 ' Limits the search to the number of ingredients they are missing
                 If keyfound > 0 And j <= missingLiquorLimit Then
-                    IniSectionIndex = SectionList(i)
-                    IniDrinkName = IniUtil.sGetINI(UserINIfilename, IniSectionIndex, "Name", "?")
+                    IniDrinkName = IniUtil.sGetINI(UserINIfilename, sectionName, "Name", "?")
                     Dim blank As String
                     If MainRecipeSortLine = "" Then
                         blank = ""
                     Else
                         blank = "|"
                     End If
-                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & Chr(126) & IniSectionIndex
+                    MainRecipeSortLine = MainRecipeSortLine & blank & IniDrinkName & recsep & sectionName
 
                 End If
 
@@ -576,18 +553,16 @@ Module RecipeRows
 
 
         If MainRecipeSortLine <> "" Then
-            MainRecipeSortArray = MainRecipeSortLine.Split(Chr(124))
+            MainRecipeSortArray = MainRecipeSortLine.Split("|"c)
             Array.Sort(MainRecipeSortArray)
-            Dim RecipeLine() As String
-            ' x is reused from the count above as the loop index.
-            For x = 0 To MainRecipeSortArray.Length - 1
-                RecipeLine = MainRecipeSortArray(x).Split(Chr(126))
-                frmMain.lbDrinkName.Items.Add(RecipeLine(0))
+            Dim entryParts() As String
+            For i = 0 To MainRecipeSortArray.Length - 1
+                entryParts = MainRecipeSortArray(i).Split(recsep)
+                frmMain.lbDrinkName.Items.Add(entryParts(0))
             Next
         End If
         If MainRecipeSortLine <> "" Then
-            drinkname = MainRecipeSortArray(0)
-            Dim z() As String = drinkname.Split(Chr(126))
+            Dim z() As String = MainRecipeSortArray(0).Split(recsep)
             DisplayRecipe(z(1))
             frmMain.lbDrinkName.SetSelected(0, True)
             frmMain.lbDrinkName.Focus()
