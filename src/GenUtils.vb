@@ -99,7 +99,7 @@ Module GenUtils
         ' Init a bunch of constand info
         ' Open the global list of drinks file
         Dim UserFile As String = Computer.FileSystem.CurrentDirectory + "\Durbinsuser.ini"
-        Dim FreeFile As String = Computer.FileSystem.CurrentDirectory + "\Durbinsbar.ini"
+        Dim BarFile As String = Computer.FileSystem.CurrentDirectory + "\Durbinsbar.ini"
 
         ' Get the existing recipe
         Dim FakeSection, KeyLine, RowPart As String
@@ -116,7 +116,7 @@ Module GenUtils
         ' If we are here, then we are a dupe.  Dupes need to search the full
         ' list of recipes and favorites to make sure we don't dupe a dupe
         ' Get the existing recipe
-        Dim FavLine, UseSection, NothingLine As String
+        Dim FavLine, UseSection, RowValue As String
         Dim FavLines() As String
         Dim EachLine, NewSection As Integer
 
@@ -147,7 +147,7 @@ Module GenUtils
 
         ' The [NULL] section lists all the drinks in the Durbinsbar file.
 
-        KeyLine = IniUtil.sGetINI(FreeFile, SourceSection, RecipeRows.NullField, "?")
+        KeyLine = IniUtil.sGetINI(BarFile, SourceSection, RecipeRows.NullField, "?")
         ' A source recipe with no key list cannot be copied, so no user number is used up.
         If KeyLine = "?" Then Exit Function   ' Shouldn't happen, but...
         KeyPart = KeyLine.Split(RecipeRows.NullField)
@@ -162,10 +162,10 @@ Module GenUtils
         ' Copy the actual associated recipe items
         For EachLine = 0 To KeyPart.Length - 1
             RowPart = KeyPart(EachLine)
-            NothingLine = IniUtil.sGetINI(FreeFile, SourceSection, RowPart, "?")
+            RowValue = IniUtil.sGetINI(BarFile, SourceSection, RowPart, "?")
             ' Keys that read back as "?" have no value and are not copied.
-            If NothingLine <> "?" Then
-                IniUtil.writeINI(UserFile, UseSection, RowPart, NothingLine)
+            If RowValue <> "?" Then
+                IniUtil.writeINI(UserFile, UseSection, RowPart, RowValue)
             End If
         Next
 
@@ -173,7 +173,7 @@ Module GenUtils
 
     Public Function LoadFavorites()
 
-        Dim Index, EachLine As Integer
+        Dim EachLine As Integer
         Dim KeyLine, Favorite, FavoriteName As String
         Dim BuildSortItem As Boolean = False
 
@@ -203,7 +203,6 @@ Module GenUtils
         ' The sort item will be Drink Name + ~ + Sort Code (that's in 100's)
         ' for example Corn whiskey~^100
 
-        Dim RecipeNumber As Integer = 0
         For EachLine = 0 To FavoritesList.Length - 1
             If FavoritesList(EachLine).Contains("^") Then
                 Favorite = IniUtil.sGetINI(RecipeRows.UserINIfilename, FavoritesList(EachLine), "Favorite", "?")
@@ -239,8 +238,6 @@ Module GenUtils
             Next
 
             ' Point us back to the beginning and show us a recipe
-            FavSplitter = FavDrinkSortTable(0)
-            FavSlot = FavSplitter.Split("~")
             ' Shows the first sorted favorite, which needs FavDrinkSortTable to hold at least one
             ' entry; BuildSortItem guarantees that here.
             DisplaySelectedFavorite(0)
@@ -259,9 +256,7 @@ Module GenUtils
 
         Dim RecipeHeader, RowPart, ResultLine As String
         Dim EachRow As Integer
-        Dim FreeType As Boolean
         Dim RowParts() As String
-        Dim SlotNumber As Integer
 
         ' FavoriteSection is an index into FavDrinkSortTable, which is in the same order as the
         ' listbox items, so it must be between 0 and the table length minus one.
@@ -281,8 +276,6 @@ Module GenUtils
         ' Step through and display each and every row. We will
         ' also check to see if we have the item in our current
         ' stock list. If not, display in the red (list) box
-        Dim BaseRecipeWindow As TextBox
-
         For EachRow = 0 To RowParts.Length - 1
 
             ' These keys are bookkeeping for the favorite, not recipe lines.
@@ -297,32 +290,28 @@ Module GenUtils
             If RowParts(EachRow) = "Name" Then
                 frmMain.txtFavRecipe.Text = ResultLine + vbNewLine + vbNewLine
             ElseIf RowParts(EachRow).Contains("Instruction") Then
-                BaseRecipeWindow = frmMain.txtFavRecipe
-                BaseRecipeWindow.Text += vbNewLine + ResultLine
+                frmMain.txtFavRecipe.Text += vbNewLine + ResultLine
             ElseIf RowParts(EachRow) = "Type" Then
-                FreeType = True
-                Select Case True
-                    ' FreeType is True, so a case matches only when its comparison is True. Codes
-                    ' other than C, S, F, H, V and P leave the type box empty.
-                    Case FreeType = (ResultLine = "C")
+                Select Case ResultLine
+                    ' Codes other than C, S, F, H, V and P leave the type box empty.
+                    Case "C"
                         frmMain.txtFavType.Text = "Cocktail"
-                    Case FreeType = (ResultLine = "S")
+                    Case "S"
                         frmMain.txtFavType.Text = "Shooter"
-                    Case FreeType = (ResultLine = "F")
+                    Case "F"
                         frmMain.txtFavType.Text = "Frozen"
-                    Case FreeType = (ResultLine = "H")
+                    Case "H"
                         frmMain.txtFavType.Text = "Hot"
-                    Case FreeType = (ResultLine = "V")
+                    Case "V"
                         frmMain.txtFavType.Text = "Non-Alcoholic"
-                    Case FreeType = (ResultLine = "P")
+                    Case "P"
                         frmMain.txtFavType.Text = "Punch/Party"
                     Case Else
                         ' Do nothing
                 End Select
             Else
                 If ResultLine <> "?" Then
-                    BaseRecipeWindow = frmMain.txtFavRecipe
-                    BaseRecipeWindow.Text += RowParts(EachRow) + "  ...  " + ResultLine + vbNewLine
+                    frmMain.txtFavRecipe.Text += RowParts(EachRow) + "  ...  " + ResultLine + vbNewLine
                 End If
             End If
 
@@ -345,8 +334,7 @@ NextRow:
             ' See if the item is in the stock list, if not mark it for 
             ' listing in the missing key.
             If Not StockKey.Contains(RowParts(EachRow) + "|") Then
-                BaseRecipeWindow = frmMain.txtFavMissing
-                BaseRecipeWindow.Text += RowParts(EachRow) + vbNewLine
+                frmMain.txtFavMissing.Text += RowParts(EachRow) + vbNewLine
             End If
 SkipNoMorePrint:
         Next
