@@ -1,6 +1,6 @@
 Module MyDrinks
 
-    'The MyDrinks Module handles all of the fucntions that the MyDrinks tab utilizes
+    'The MyDrinks Module handles all of the functions that the MyDrinks tab utilizes
 
 #Region "Declare Public Variables"
     Public MyDrinkSortLine As String
@@ -131,7 +131,7 @@ Module MyDrinks
     End Function
 
     Public Function MyEditSetup()
-        Dim TempSection As String, TempArray() As String, TempArray2() As String, MyLimiter As String, TempIng As String
+        Dim TempSection As String, TempArray() As String, TempArray2() As String, IngredientLines As String, InstructionLines As String
         Dim j As Integer
 
         ClearMyEdits()
@@ -170,9 +170,9 @@ Module MyDrinks
 
             TempSection = IniUtil.sGetINI(RecipeRows.UserINIfilename, MyEditSection, RecipeRows.NullField, "?")
             TempArray = TempSection.Split(RecipeRows.NullField)
-            MyLimiter = ""
-            TempIng = ""
-            'Get each bit of information besides the name, type, & user tags; that info is placed in MyLimiter & TempIng
+            IngredientLines = ""
+            InstructionLines = ""
+            'Get each bit of information besides the name, type, & user tags; that info is placed in IngredientLines & InstructionLines
             For loop5 As Integer = 0 To TempArray.Length() - 1 'For 0 to the length of the table minus 1
                 ' Every key except Name, Type, User, Favorite and the Instruction keys is treated
                 ' as an ingredient. For example, keys Vodka=2 oz and Lime=1 wedge build "Vodka=2
@@ -183,18 +183,18 @@ Module MyDrinks
                     ElseIf TempArray(loop5).Contains("Instruction") = True Then 'If tag has "Instruction" then it a recipe instruction step
                         ' Instruction steps appear in the order their keys are listed in the
                         ' section, not by any number in the key name.
-                        TempIng = TempIng & IniUtil.sGetINI(RecipeRows.UserINIfilename, MyEditSection, TempArray(loop5), " ") & "|" ' get it and separate it with a |
+                        InstructionLines = InstructionLines & IniUtil.sGetINI(RecipeRows.UserINIfilename, MyEditSection, TempArray(loop5), " ") & "|" ' get it and separate it with a |
                     ElseIf TempArray(loop5) > "" Then 'If tag has a value it's most likely an ingredient and amount otherwise it's information I don't care about
-                        MyLimiter = MyLimiter & TempArray(loop5) & "="
-                        MyLimiter = MyLimiter & IniUtil.sGetINI(RecipeRows.UserINIfilename, MyEditSection, TempArray(loop5), "?")
-                        MyLimiter = MyLimiter & "|"
+                        IngredientLines = IngredientLines & TempArray(loop5) & "="
+                        IngredientLines = IngredientLines & IniUtil.sGetINI(RecipeRows.UserINIfilename, MyEditSection, TempArray(loop5), "?")
+                        IngredientLines = IngredientLines & "|"
                     End If
                 End If
             Next
 
             frmMain.cbAddToFavorites.Checked = MyEditIsAFavorite
             'Load the ingredients into lbxMyIngredientList
-            TempArray = MyLimiter.Split("|")
+            TempArray = IngredientLines.Split("|")
             frmMain.lbxMyIngredientList.Items.Clear()
             For loop2 As Integer = 0 To TempArray.Length() - 1 'For 0 to the length of the table minus 1
                 ' Each line ends with "|", so the split leaves an empty last element, and this
@@ -206,7 +206,7 @@ Module MyDrinks
 
             'Load the Instructions into txtMyInstructions
             frmMain.txtMyInstructions.Text = ""
-            TempArray2 = TempIng.Split("|")
+            TempArray2 = InstructionLines.Split("|")
             For loop3 As Integer = 0 To TempArray2.Length() - 1 'For 0 to the length of the table minus 1
                 If TempArray2(loop3) <> "" Then
                     frmMain.txtMyInstructions.Text &= TempArray2(loop3) & vbNewLine
