@@ -270,11 +270,9 @@ Partial Public Class frmMain
         Dim UpperLimit As Integer
         Dim index As Integer
         Dim IngredientArray() As String
-        Dim TempArray As String
-        Dim ValidData As Boolean
+        Dim IngredientLine As String
         'Check to make sure data is in the data fields
-        ValidData = MyDrinks.MyEditValidation()
-        If ValidData = False Then Exit Sub
+        If Not MyDrinks.MyEditValidation() Then Exit Sub
         '------------------------------------------------------------------------
         'OK....  Either it's a new drink or we're editing an old one.
         '------------------------------------------------------------------------
@@ -313,14 +311,14 @@ Partial Public Class frmMain
         LowerLimit = 0
         UpperLimit = lbxMyIngredientList.Items.Count - 1
         For index = LowerLimit To UpperLimit
-            TempArray = lbxMyIngredientList.Items(index)
+            IngredientLine = lbxMyIngredientList.Items(index)
             'If an item is present, write it to the user file
-            If TempArray <> "" Then
+            If IngredientLine <> "" Then
                 ' Items come from btnMyAdd and txtMyAmount as "ingredient =amount", so "Vodka =1
                 ' oz" is written with key "Vodka " and value "1 oz". If the amount holds another
                 ' "=", only the text before it is saved, so keep this split in step with those two
                 ' Add calls.
-                IngredientArray = TempArray.Split("=")
+                IngredientArray = IngredientLine.Split("=")
                 IniUtil.writeINI(RecipeRows.UserINIfilename, MyDrinks.MyEditSection, IngredientArray(0), IngredientArray(1))
             End If
         Next index
@@ -329,14 +327,13 @@ Partial Public Class frmMain
         TempString = txtMyInstructions.Text
         'Remove any carriage returns from the string
         For index = 1 To TempString.Length - 1
-            If Mid(TempString, index, 1) = Chr(13) Then
+            If Mid(TempString, index, 1) = vbCr Then
                 Mid(TempString, index, Integer.MaxValue) = " "
             End If
         Next index
-        TempArray = TempString
         ' After the CRs have become spaces, splitting on LF alone gives one entry per typed line,
         ' so "Shake " and "Strain" in the example above.
-        Instructions = TempArray.Split(Chr(10))
+        Instructions = TempString.Split(vbLf)
         'Then Writing the string array into the user file
         For index = 0 To Instructions.Length - 1
             'Ignore blank lines
@@ -405,7 +402,6 @@ Partial Public Class frmMain
 #Region " Search Process "
     Public Sub TheSearchRoutine()
         Dim lbCount As Integer
-        Dim SearchMeth As Boolean
         GenUtils.DisableAllButtons()
         'Set up listbox
         lbDrinkName.Items.Clear()
@@ -418,8 +414,7 @@ Partial Public Class frmMain
         ' With Select Case True the first true case wins. A liquor name takes priority over a
         ' drink name, and only when both are empty or "<Any>" does the stock-based GeneralSearch
         ' run.
-        SearchMeth = True
-        Select Case SearchMeth
+        Select Case True
             Case (cbLiquorName.Text > "" And cbLiquorName.Text <> "<Any>")
                 RecipeRows.SearchByIngredient(cbLiquorName.Text)
             Case (txtDrinkName.Text > "" And txtDrinkName.Text <> "<Any>")
@@ -458,7 +453,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtMyAmount_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMyAmount.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             lbxMyIngredientList.Items.Add(cbxMyIngredient.Text & " =" & txtMyAmount.Text)
             cbxMyIngredient.Text = ""
             txtMyAmount.Text = ""
