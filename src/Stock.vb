@@ -20,7 +20,6 @@ Module Stock
         Dim myIndex As Integer        'index stock item currently being examined
         Dim myIngredient As String    'current ingredient
         Dim myCheckState As String    'current ingredient check state
-        Dim myDefault As String = Nothing
         'reset strings to build from INI into empty state
         frmMain.cbLiquorName.Items.Clear()          'reset combobox
         frmMain.cbLiquorName.Items.Add("<Any>")    'and add these items...
@@ -35,13 +34,13 @@ Module Stock
         frmMain.cbxMyIngredient.Items.Clear()     'Recipe Items List
         '
         'load stock dictionary
-        StockRegData = sGetINI(BarINIfilename, "Alcohol", myDefault, "?")
+        StockRegData = sGetINI(BarINIfilename, "Alcohol", NullField, "?")
         ' "?" is the fallback passed to sGetINI for a missing value; in that case the section adds
         ' no items and this list stays empty.
         If StockRegData <> "?" Then
-            ' myDefault is Nothing, and passed as the separator it converts to the null character,
+            ' NullField is Nothing, and passed as the separator it converts to the null character,
             ' so the section text is cut at each null character.
-            StockItems = StockRegData.Split(myDefault)
+            StockItems = StockRegData.Split(NullField)
             For myIndex = 0 To (StockItems.Length - 1)
                 ' This keeps only pieces that sort after a single space, so the empty pieces a
                 ' split leaves (for example after a trailing separator) never become list entries.
@@ -64,9 +63,9 @@ Module Stock
                 frmMain.lbxHardAlcohol.SetItemChecked(myIndex, False)
             End If
         Next
-        StockRegData = sGetINI(BarINIfilename, "Liqueur", myDefault, "?")
+        StockRegData = sGetINI(BarINIfilename, "Liqueur", NullField, "?")
         If StockRegData <> "?" Then
-            StockItems = StockRegData.Split(myDefault)
+            StockItems = StockRegData.Split(NullField)
             For myIndex = 0 To (StockItems.Length - 1)
                 If StockItems(myIndex) > " " Then
                     frmMain.lbxLiqueurs.Items.Add(StockItems(myIndex))
@@ -85,9 +84,9 @@ Module Stock
                 frmMain.lbxLiqueurs.SetItemChecked(myIndex, False)
             End If
         Next
-        StockRegData = sGetINI(BarINIfilename, "Mixer", myDefault, "?")
+        StockRegData = sGetINI(BarINIfilename, "Mixer", NullField, "?")
         If StockRegData <> "?" Then
-            StockItems = StockRegData.Split(myDefault)
+            StockItems = StockRegData.Split(NullField)
             For myIndex = 0 To (StockItems.Length - 1)
                 If StockItems(myIndex) > " " Then
                     frmMain.lbxMixers.Items.Add(StockItems(myIndex))
@@ -106,9 +105,9 @@ Module Stock
                 frmMain.lbxMixers.SetItemChecked(myIndex, False)
             End If
         Next
-        StockRegData = sGetINI(BarINIfilename, "Wine", myDefault, "?")
+        StockRegData = sGetINI(BarINIfilename, "Wine", NullField, "?")
         If StockRegData <> "?" Then
-            StockItems = StockRegData.Split(myDefault)
+            StockItems = StockRegData.Split(NullField)
             For myIndex = 0 To (StockItems.Length - 1)
                 If StockItems(myIndex) > " " Then
                     frmMain.lbxWines.Items.Add(StockItems(myIndex))
@@ -127,9 +126,9 @@ Module Stock
                 frmMain.lbxWines.SetItemChecked(myIndex, False)
             End If
         Next
-        StockRegData = sGetINI(BarINIfilename, "Miscellaneous", myDefault, "?")
+        StockRegData = sGetINI(BarINIfilename, "Miscellaneous", NullField, "?")
         If StockRegData <> "?" Then
-            StockItems = StockRegData.Split(myDefault)
+            StockItems = StockRegData.Split(NullField)
             For myIndex = 0 To (StockItems.Length - 1)
                 If StockItems(myIndex) > " " Then
                     frmMain.lbxMisc.Items.Add(StockItems(myIndex))
@@ -284,11 +283,10 @@ Module Stock
         Dim myIndex As Integer        'index item currently being written
         Dim myIngredient As String    'current ingredient
         Dim myCheckState As String    'current ingredient check state
-        Dim myDefault As String = Nothing
         'restore stock dictionary
-        StockRegData = sGetINI(UserINIfilename, "Alcohol", myDefault, "?")
+        StockRegData = sGetINI(UserINIfilename, "Alcohol", NullField, "?")
         ' The same null-character split as in LoadStockFromINI.
-        StockItems = StockRegData.Split(myDefault)
+        StockItems = StockRegData.Split(NullField)
         For myIndex = 0 To (StockItems.Length - 1)
             myIngredient = StockItems(myIndex)
             myCheckState = sGetINI(UserINIfilename, "Alcohol", myIngredient, "?")
@@ -298,8 +296,8 @@ Module Stock
                 writeINI(BarINIfilename, "Alcohol", myIngredient, myCheckState)
             End If
         Next
-        StockRegData = sGetINI(UserINIfilename, "Liqueur", myDefault, "?")
-        StockItems = StockRegData.Split(myDefault)
+        StockRegData = sGetINI(UserINIfilename, "Liqueur", NullField, "?")
+        StockItems = StockRegData.Split(NullField)
         For myIndex = 0 To (StockItems.Length - 1)
             myIngredient = StockItems(myIndex)
             myCheckState = sGetINI(UserINIfilename, "Liqueur", myIngredient, "?")
@@ -307,8 +305,8 @@ Module Stock
                 writeINI(BarINIfilename, "Liqueur", myIngredient, myCheckState)
             End If
         Next
-        StockRegData = sGetINI(UserINIfilename, "Mixer", myDefault, "?")
-        StockItems = StockRegData.Split(myDefault)
+        StockRegData = sGetINI(UserINIfilename, "Mixer", NullField, "?")
+        StockItems = StockRegData.Split(NullField)
         For myIndex = 0 To (StockItems.Length - 1)
             myIngredient = StockItems(myIndex)
             myCheckState = sGetINI(UserINIfilename, "Mixer", myIngredient, "?")
@@ -316,8 +314,8 @@ Module Stock
                 writeINI(BarINIfilename, "Mixer", myIngredient, myCheckState)
             End If
         Next
-        StockRegData = sGetINI(UserINIfilename, "Wine", myDefault, "?")
-        StockItems = StockRegData.Split(myDefault)
+        StockRegData = sGetINI(UserINIfilename, "Wine", NullField, "?")
+        StockItems = StockRegData.Split(NullField)
         For myIndex = 0 To (StockItems.Length - 1)
             myIngredient = StockItems(myIndex)
             myCheckState = sGetINI(UserINIfilename, "Wine", myIngredient, "?")
@@ -325,8 +323,8 @@ Module Stock
                 writeINI(BarINIfilename, "Wine", myIngredient, myCheckState)
             End If
         Next
-        StockRegData = sGetINI(UserINIfilename, "Miscellaneous", myDefault, "?")
-        StockItems = StockRegData.Split(myDefault)
+        StockRegData = sGetINI(UserINIfilename, "Miscellaneous", NullField, "?")
+        StockItems = StockRegData.Split(NullField)
         For myIndex = 0 To (StockItems.Length - 1)
             myIngredient = StockItems(myIndex)
             myCheckState = sGetINI(UserINIfilename, "Miscellaneous", myIngredient, "?")
