@@ -95,11 +95,6 @@ Module GenUtils
         ' then the recipe and the ingredients list should be added to the
         ' frmMain window as well. If there is already a person favorite
         ' and dupe of the recipe in place, then we won't duplicate it.
-        '
-        ' Init a bunch of constand info
-        ' Open the global list of drinks file
-        Dim UserFile As String = Computer.FileSystem.CurrentDirectory + "\Durbinsuser.ini"
-        Dim BarFile As String = Computer.FileSystem.CurrentDirectory + "\Durbinsbar.ini"
 
         ' Get the existing recipe
         Dim FakeSection, KeyLine, RowPart As String
@@ -109,7 +104,7 @@ Module GenUtils
         ' Sections starting with "^" already live in the user file, so only the Favorite flag
         ' needs setting; no copy is made.
         If FakeSection.Contains("^") Then
-            IniUtil.writeINI(UserFile, FakeSection, "Favorite", "True")
+            IniUtil.writeINI(RecipeRows.UserINIfilename, FakeSection, "Favorite", "True")
             Exit Function
         End If
 
@@ -122,14 +117,14 @@ Module GenUtils
 
         ' Section names come back joined by NullField; only those starting with "^" are user
         ' copies.
-        FavLine = IniUtil.sGetINI(UserFile, RecipeRows.NullField, RecipeRows.NullField, "?")
+        FavLine = IniUtil.sGetINI(RecipeRows.UserINIfilename, RecipeRows.NullField, RecipeRows.NullField, "?")
         If FavLine <> "?" Then
             FavLines = FavLine.Split(RecipeRows.NullField)
             For EachLine = 0 To FavLines.Length - 1
                 If FavLines(EachLine).Contains("^") Then
                     ' Each user copy stores its source section under Dupe, so a second copy of the
                     ' same recipe is refused here.
-                    If SourceSection = IniUtil.sGetINI(UserFile, FavLines(EachLine), "Dupe", "?") Then
+                    If SourceSection = IniUtil.sGetINI(RecipeRows.UserINIfilename, FavLines(EachLine), "Dupe", "?") Then
                         MessageBox.Show("That recipe is already one of your favorites.", _
                             "Duplicating Favorite")
                         Exit Function
@@ -147,7 +142,7 @@ Module GenUtils
 
         ' The [NULL] section lists all the drinks in the Durbinsbar file.
 
-        KeyLine = IniUtil.sGetINI(BarFile, SourceSection, RecipeRows.NullField, "?")
+        KeyLine = IniUtil.sGetINI(RecipeRows.BarINIfilename, SourceSection, RecipeRows.NullField, "?")
         ' A source recipe with no key list cannot be copied, so no user number is used up.
         If KeyLine = "?" Then Exit Function   ' Shouldn't happen, but...
         KeyPart = KeyLine.Split(RecipeRows.NullField)
@@ -156,16 +151,16 @@ Module GenUtils
         NewSection = GetUsersNextNumber()
         UseSection = "^" + CStr(NewSection)
         ' UseSection is the new next number
-        IniUtil.writeINI(UserFile, UseSection, "Dupe", SourceSection)
-        IniUtil.writeINI(UserFile, UseSection, "Favorite", "True")
+        IniUtil.writeINI(RecipeRows.UserINIfilename, UseSection, "Dupe", SourceSection)
+        IniUtil.writeINI(RecipeRows.UserINIfilename, UseSection, "Favorite", "True")
 
         ' Copy the actual associated recipe items
         For EachLine = 0 To KeyPart.Length - 1
             RowPart = KeyPart(EachLine)
-            RowValue = IniUtil.sGetINI(BarFile, SourceSection, RowPart, "?")
+            RowValue = IniUtil.sGetINI(RecipeRows.BarINIfilename, SourceSection, RowPart, "?")
             ' Keys that read back as "?" have no value and are not copied.
             If RowValue <> "?" Then
-                IniUtil.writeINI(UserFile, UseSection, RowPart, RowValue)
+                IniUtil.writeINI(RecipeRows.UserINIfilename, UseSection, RowPart, RowValue)
             End If
         Next
 
